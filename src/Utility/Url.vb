@@ -3,7 +3,7 @@ Class Url
 
     'See if it's a valid YouTube url
     'Note: The link must contain 'http://' and 'youtube.'
-    Friend Shared Function IsValidYouTubeLink(ByVal url As String) As String
+    Friend Shared Function IsValidYouTubeLink(ByVal url As String) As Boolean
         If url IsNot Nothing AndAlso url.Length > 0 AndAlso
             url.StartsWith("http://", StringComparison.OrdinalIgnoreCase) AndAlso
             url.Contains("youtube.") Then
