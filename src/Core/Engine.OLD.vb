@@ -13,6 +13,7 @@ Imports YouChoob.Common
 Imports YouChoob.Types
 Imports YouChoob.Common.Forms
 Imports Newtonsoft.Json
+Imports Settings = YouChoob.Common.Settings
 
 Namespace YouChoob.Core
 
@@ -440,7 +441,7 @@ Namespace YouChoob.Core
             Gui.DownloadProgress(bytesRead)
             ' The percentage shown is the value DownloadPercentile holds after
             ' Gui.DownloadProgress has run.
-            Gui.WindowText("[" + RuntimeData.DownloadPercentile.ToString(Globalization.CultureInfo.CurrentCulture) + "%] " + Main.WindowTitle)
+            Gui.WindowText("[" + RuntimeData.DownloadPercentile.ToString(Global.System.Globalization.CultureInfo.CurrentCulture) + "%] " + Main.WindowTitle)
         End Sub
 
         Friend Shared Sub StartNextBatchDownload()

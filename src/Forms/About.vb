@@ -14,10 +14,10 @@ Friend Class About
         Me.labVersion.Text = Application.ProductVersion.Substring(0, 4)
         ' Each placeholder in the resource text is swapped for a statistic; "N0" adds group
         ' separators and drops decimals, so 12345 shows as "12,345" in en-US.
-        Me.Scroller.Text = My.Resources.Scroller.Replace("%APP_LAUNCHED%", Settings.Statistics.AppLaunched.ToString("N0")) _
-                                                .Replace("%APP_RUNTIME%", String.Concat(Settings.Statistics.AppRunningTime.Hours.ToString("00"), "h:", Settings.Statistics.AppRunningTime.Minutes.ToString("00"), "m:", Settings.Statistics.AppRunningTime.Seconds.ToString("00"), "s")) _
-                                                .Replace("%VID_DOWNLOADS%", Settings.Statistics.DownloadedVideos.ToString("N0")) _
-                                                .Replace("%VID_DOWNLOADSTOTAL%", String.Concat(Settings.Statistics.DownloadedMB.ToString("N0"), " MB"))
+        Me.Scroller.Text = My.Resources.Scroller.Replace("%APP_LAUNCHED%", Common.Settings.Statistics.AppLaunched.ToString("N0")) _
+                                                .Replace("%APP_RUNTIME%", String.Concat(Common.Settings.Statistics.AppRunningTime.Hours.ToString("00"), "h:", Common.Settings.Statistics.AppRunningTime.Minutes.ToString("00"), "m:", Common.Settings.Statistics.AppRunningTime.Seconds.ToString("00"), "s")) _
+                                                .Replace("%VID_DOWNLOADS%", Common.Settings.Statistics.DownloadedVideos.ToString("N0")) _
+                                                .Replace("%VID_DOWNLOADSTOTAL%", String.Concat(Common.Settings.Statistics.DownloadedMB.ToString("N0"), " MB"))
         ' Scrolling starts only after the text is filled in.
         Me.Scroller.StartScrolling()
     End Sub

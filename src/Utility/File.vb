@@ -19,7 +19,7 @@ Friend NotInheritable Class File
         Try
 
             ' Test that the file exists
-            Return System.IO.File.Exists(fileName)
+            Return IO.File.Exists(fileName)
 
         Catch e As Exception
 
@@ -42,8 +42,8 @@ Friend NotInheritable Class File
 
 
             ' If the file exists then delete it
-            If System.IO.File.Exists(fileName) Then
-                System.IO.File.Delete(fileName)
+            If IO.File.Exists(fileName) Then
+                IO.File.Delete(fileName)
             End If
 
         Catch e As Exception
@@ -144,7 +144,7 @@ Friend NotInheritable Class File
         Try
 
             ' Test that the file exists
-            If Not System.IO.File.Exists(fileName) Then Return Nothing
+            If Not IO.File.Exists(fileName) Then Return Nothing
 
             ' Load the bitmap from the filename
             Dim originalImage As Image = Image.FromFile(fileName)

@@ -84,7 +84,7 @@ Class Xml
                 Catch ex As Exception
                 End Try
             End If
-            File.Move(tempFilename, fileName)
+            IO.File.Move(tempFilename, fileName)
         Catch ex As Exception
             'This prevents an application that shouldn't crash
             'from crashing due to inadaquacies with our code.
