@@ -485,9 +485,9 @@ Namespace YouChoob.Core
             Dim SignatureKey As String
 
             ' The +3 skips the " = " in front of the brace, so the text starts at "{"; the length
-            ' ends it just before the last "};<" on the line.
+            ' ends it with the closing brace of the last "};<" on the line.
             Dim str1 As Integer = str.IndexOf(" = {""") + 3
-            Dim str2 As Integer = str.LastIndexOf("};<") - str1
+            Dim str2 As Integer = str.LastIndexOf("};<") + 1 - str1
             str = str.Substring(str1, str2)
 
             flashVarsObject = JsonConvert.DeserializeObject(str)
