@@ -1,0 +1,79 @@
+Imports YouChoob
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts the program's main window the way My.Application does, on files in a folder of the
+''' test's own, and pumps its messages while a test waits.
+''' </summary>
+Friend Module Ui
+    Friend Folder As String
+
+    ''' <summary>
+    ''' A new folder for the settings, statistics and downloads, with the settings a test gives
+    ''' written where the program reads them.
+    ''' </summary>
+    Friend Function NewSettings() As Types.Settings
+        Folder = Path.Combine(Path.GetTempPath(), "youchoob-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        Common.Locations.File.Settings = Path.Combine(Folder, "settings.json")
+        Common.Locations.File.Statistics = Path.Combine(Folder, "statistics.json")
+        Dim settings As New Types.Settings
+        settings.Startup.AutomaticallyImportClipboardLink = False
+        settings.Downloads.DoNotPromptForFilename = True
+        settings.Downloads.DefaultDirectory = Folder
+        Return settings
+    End Function
+
+    Friend Function StartMain(ByVal settings As Types.Settings) As Forms.Main
+        Utility.Serializer.SaveJson(settings, Common.Locations.File.Settings)
+        Dim main As Forms.Main = My.Forms.Main
+        main.Show()
+        Application.DoEvents()
+        Return main
+    End Function
+
+    Friend Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 30) As Boolean
+        Dim deadline As Date = Date.Now.AddSeconds(seconds)
+        While Not condition()
+            If Date.Now > deadline Then Return False
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Runs answer on the next window that opens over the main one (a message box, the quality
+    ''' window), from inside its modal loop, and gives its title.
+    ''' </summary>
+    Friend Function OnDialog(ByVal answer As Action(Of Form)) As Func(Of String)
+        Dim title As String = Nothing
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   For Each open As Form In Application.OpenForms
+                                       If Not TypeOf open Is Forms.Main AndAlso open.Visible Then
+                                           timer.Stop()
+                                           title = open.Text
+                                           answer(open)
+                                           Return
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        Return Function() title
+    End Function
+
+    ''' <summary>
+    ''' Closes the main window, after the download and thumbnail threads are done with it.
+    ''' </summary>
+    Friend Sub CloseMain(ByVal main As Forms.Main)
+        WaitFor(Function() Not IsRunning(Core.EngineOld.threadDoDownload) AndAlso Not IsRunning(Core.EngineOld.threadDownloadThumbnail))
+        main.Close()
+        Application.DoEvents()
+    End Sub
+
+    Private Function IsRunning(ByVal thread As Threading.Thread) As Boolean
+        Return thread IsNot Nothing AndAlso thread.IsAlive
+    End Function
+End Module
