@@ -1,6 +1,7 @@
 Imports YouChoob
 
 Public Class StartTests
+    Inherits WindowTest
     <Fact>
     Public Sub StartLoadsSettingsCountsTheLaunchAndSavesOnClose()
         Dim settings As Types.Settings = NewSettings()

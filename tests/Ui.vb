@@ -8,6 +8,7 @@ Imports YouChoob
 ''' </summary>
 Friend Module Ui
     Friend Folder As String
+    Private ReadOnly Timers As New List(Of Timer)
 
     ''' <summary>
     ''' A new folder for the settings, statistics and downloads, with the settings a test gives
@@ -50,6 +51,7 @@ Friend Module Ui
     Friend Function OnDialog(ByVal answer As Action(Of Form)) As Func(Of String)
         Dim title As String = Nothing
         Dim timer As New Timer With {.Interval = 50}
+        Timers.Add(timer)
         AddHandler timer.Tick, Sub()
                                    For Each open As Form In Application.OpenForms
                                        If Not TypeOf open Is Forms.Main AndAlso open.Visible Then
@@ -73,7 +75,68 @@ Friend Module Ui
         Application.DoEvents()
     End Sub
 
+    ''' <summary>
+    ''' After each test, whatever it left: answers not used, open windows, the main window.
+    ''' </summary>
+    Friend Sub CleanUp()
+        For Each timer As Timer In Timers
+            timer.Dispose()
+        Next
+        Timers.Clear()
+        For Each open As Form In Application.OpenForms.Cast(Of Form).Reverse().ToList()
+            If TypeOf open Is Forms.Main Then CloseMain(CType(open, Forms.Main)) Else open.Close()
+        Next
+    End Sub
+
     Private Function IsRunning(ByVal thread As Threading.Thread) As Boolean
         Return thread IsNot Nothing AndAlso thread.IsAlive
     End Function
 End Module
+
+''' <summary>
+''' The video site stand-in on a free port of 127.0.0.1, serving the test's folder.
+''' </summary>
+Friend Class Site
+    Implements IDisposable
+
+    Private ReadOnly _site As VideoSite
+    Friend ReadOnly Root As String
+    Friend ReadOnly Files As String = Path.Combine(Ui.Folder, "site")
+
+    Friend Sub New()
+        Directory.CreateDirectory(Files)
+        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        probe.Start()
+        Dim port As Integer = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
+        probe.Stop()
+        _site = New VideoSite(port, Files)
+        _site.Start()
+        Root = "http://127.0.0.1:" & port & "/youtube.com/watch?v="
+    End Sub
+
+    ''' <summary>
+    ''' Writes a video file of the given size in random bytes and gives its bytes.
+    ''' </summary>
+    Friend Function AddVideo(ByVal name As String, ByVal size As Integer) As Byte()
+        Dim bytes(size - 1) As Byte
+        Dim random As New Random(size)
+        random.NextBytes(bytes)
+        File.WriteAllBytes(Path.Combine(Files, name), bytes)
+        Return bytes
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _site.Stop()
+    End Sub
+End Class
+
+''' <summary>
+''' A test of the main window: whatever the test leaves open is closed after it.
+''' </summary>
+Public MustInherit Class WindowTest
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CleanUp()
+    End Sub
+End Class

@@ -5,18 +5,19 @@
 '   VideoSite PORT FOLDER
 Imports System.IO
 Imports System.Net
+Imports System.Net.Sockets
 Imports System.Text
 Imports System.Threading
 
 Public Class VideoSite
-    Private ReadOnly _listener As New HttpListener
+    Private ReadOnly _listener As TcpListener
     Private ReadOnly _folder As String
     Private ReadOnly _port As Integer
 
     Public Sub New(ByVal port As Integer, ByVal folder As String)
         _port = port
         _folder = folder
-        _listener.Prefixes.Add("http://127.0.0.1:" & port & "/")
+        _listener = New TcpListener(IPAddress.Loopback, port)
     End Sub
 
     Public Shared Sub Main(ByVal args As String())
@@ -37,43 +38,50 @@ Public Class VideoSite
     End Sub
 
     Public Sub [Stop]()
-        _listener.Close()
+        _listener.Stop()
     End Sub
 
     Private Sub Listen()
-        While _listener.IsListening
-            Dim context As HttpListenerContext
+        While True
+            Dim client As TcpClient
             Try
-                context = _listener.GetContext()
+                client = _listener.AcceptTcpClient()
             Catch ex As Exception
                 Return
             End Try
-            ThreadPool.QueueUserWorkItem(Sub(state) Answer(context))
+            ThreadPool.QueueUserWorkItem(Sub(state) Answer(client))
         End While
     End Sub
 
-    Private Sub Answer(ByVal context As HttpListenerContext)
-        Dim response As HttpListenerResponse = context.Response
-        Try
-            Dim path As String = context.Request.Url.AbsolutePath
-            Dim parts As String() = path.Split("/"c)
-            If path.EndsWith("/watch") AndAlso context.Request.QueryString("v") IsNot Nothing Then
-                Dim page As String = WatchPage(context.Request.QueryString("v"))
-                If page IsNot Nothing Then Send(response, Encoding.UTF8.GetBytes(page), "text/html; charset=utf-8") : Return
-            ElseIf path = "/videoplayback" Then
-                Dim file As String = Local(context.Request.QueryString("file"))
-                If file IsNot Nothing Then Send(response, IO.File.ReadAllBytes(file), "video/" & IO.Path.GetExtension(file).TrimStart("."c)) : Return
-            ElseIf parts.Length = 4 AndAlso parts(1) = "vi" AndAlso parts(3).EndsWith(".jpg") Then
-                Dim file As String = Local(parts(2) & ".jpg")
-                If file IsNot Nothing Then Send(response, IO.File.ReadAllBytes(file), "image/jpeg") : Return
-            End If
-            response.StatusCode = 404
-            Send(response, Encoding.UTF8.GetBytes("Not found"), "text/plain")
-        Catch ex As Exception
-            ' The client went away, e.g. a stopped download.
-        Finally
-            response.Close()
-        End Try
+    ''' <summary>
+    ''' Reads one GET request and answers it, whatever host it was addressed to, then closes.
+    ''' </summary>
+    Private Sub Answer(ByVal client As TcpClient)
+        Using client
+            Try
+                Dim stream As NetworkStream = client.GetStream()
+                Dim reader As New StreamReader(stream, Encoding.ASCII)
+                Dim target As String = reader.ReadLine().Split(" "c)(1)
+                While reader.ReadLine().Length > 0
+                End While
+                Dim address As New Uri(New Uri("http://127.0.0.1/"), target)
+                Dim query As Specialized.NameValueCollection = Web.HttpUtility.ParseQueryString(address.Query)
+                Dim parts As String() = address.AbsolutePath.Split("/"c)
+                If address.AbsolutePath.EndsWith("/watch") AndAlso query("v") IsNot Nothing Then
+                    Dim page As String = WatchPage(query("v"))
+                    If page IsNot Nothing Then Send(stream, "200 OK", Encoding.UTF8.GetBytes(page), "text/html; charset=utf-8") : Return
+                ElseIf address.AbsolutePath = "/videoplayback" Then
+                    Dim file As String = Local(query("file"))
+                    If file IsNot Nothing Then Send(stream, "200 OK", IO.File.ReadAllBytes(file), "video/" & IO.Path.GetExtension(file).TrimStart("."c)) : Return
+                ElseIf parts.Length = 4 AndAlso parts(1) = "vi" AndAlso parts(3).EndsWith(".jpg") Then
+                    Dim file As String = Local(parts(2) & ".jpg")
+                    If file IsNot Nothing Then Send(stream, "200 OK", IO.File.ReadAllBytes(file), "image/jpeg") : Return
+                End If
+                Send(stream, "404 Not Found", Encoding.ASCII.GetBytes("Not found"), "text/plain")
+            Catch ex As Exception
+                ' A malformed request, or the client went away, e.g. a stopped download.
+            End Try
+        End Using
     End Sub
 
     ''' <summary>
@@ -114,9 +122,9 @@ Public Class VideoSite
                "</body></html>" & vbLf
     End Function
 
-    Private Shared Sub Send(ByVal response As HttpListenerResponse, ByVal body As Byte(), ByVal contentType As String)
-        response.ContentType = contentType
-        response.ContentLength64 = body.Length
-        response.OutputStream.Write(body, 0, body.Length)
+    Private Shared Sub Send(ByVal stream As Stream, ByVal status As String, ByVal body As Byte(), ByVal contentType As String)
+        Dim head As Byte() = Encoding.ASCII.GetBytes("HTTP/1.0 " & status & vbCrLf & "Content-Type: " & contentType & vbCrLf & "Content-Length: " & body.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
+        stream.Write(head, 0, head.Length)
+        stream.Write(body, 0, body.Length)
     End Sub
 End Class
