@@ -69,7 +69,7 @@ Class BatchDownload
                 ' user deletes it from the list.
                 If LastAddedUrl <> clipText Then
 
-                    Dim URLList As String() = txtDownloadURLs.Text.Split(ControlChars.Cr)
+                    Dim URLList As String() = txtDownloadURLs.Text.Split(ControlChars.Cr, ControlChars.Lf)
 
                     ' Recorded as last added so this check is not repeated each tick.
                     If clipText.ToLower(CultureInfo.InvariantCulture) = Common.Forms.Main.txtStep1_VideoPageUrl.Text.ToLower(CultureInfo.InvariantCulture) Then ' Never add currently processing URL
@@ -110,9 +110,9 @@ Class BatchDownload
 
     Private Function SaveURLs() As Boolean
         Dim InvalidUrl As Boolean
-        ' Splitting on Cr alone leaves the Lf at the start of every later line, so the length test
-        ' and validation use trimmed text.
-        Dim lines As String() = txtDownloadURLs.Text.Split(ControlChars.Cr)
+        ' Lines end in CrLf, or in Lf alone where Mono's text box typed them; the empty pieces
+        ' between Cr and Lf fail the length test.
+        Dim lines As String() = txtDownloadURLs.Text.Split(ControlChars.Cr, ControlChars.Lf)
         ' The list is cleared first, so when False is returned it already holds the valid lines
         ' read.
         Common.Settings.Main.Batch.List.Clear()
