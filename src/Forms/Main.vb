@@ -393,9 +393,9 @@ Partial Friend Class Main
             End If
 
             ' Verify the default destination directory...
-            If (Common.Settings.Main.Batch.List.Count > 0) Then
-                ' The directory is only checked when the batch has entries, and QuietMode is only
-                ' set in that case.
+            If (Common.Settings.Main.Batch.List.Count > 0) OrElse QuietMode Then
+                ' The directory is only checked when the batch has entries or its last entry is
+                ' starting (StartNextBatchDownload set QuietMode), and QuietMode is only set then.
                 If Not (Utility.Path.IsWritable(Common.Settings.Main.Downloads.DefaultDirectory, Application.ProductName)) Then
                     If (MessageBox.Show("The default destination directory is not writable. Please use the Settings window to change the Default Download Folder to one that exists before continuing. Display the Settings window now?", "Batch Download", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then
                         Common.Forms.DisplaySettings()
