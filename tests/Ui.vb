@@ -36,16 +36,26 @@ Friend Module Ui
 
     Friend Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 30) As Boolean
         Dim deadline As Date = Date.Now.AddSeconds(seconds)
-        While Not condition()
-            If Date.Now > deadline Then Return False
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        End While
+        ' A window that no answer came for would hold the test in its modal loop: past the time,
+        ' every window but the main one is closed.
+        Using watchdog As New Timer With {.Interval = seconds * 1000}
+            AddHandler watchdog.Tick, Sub()
+                                          For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                              If Not TypeOf open Is Forms.Main Then open.Close()
+                                          Next
+                                      End Sub
+            watchdog.Start()
+            While Not condition()
+                If Date.Now > deadline Then Return False
+                Application.DoEvents()
+                Threading.Thread.Sleep(10)
+            End While
+        End Using
         Return True
     End Function
 
     ''' <summary>
-    ''' Runs answer on the next window that opens over the main one (a message box, the quality
+    ''' Runs answer on the newest window open over the main one (a message box, the quality
     ''' window), from inside its modal loop, and gives its title.
     ''' </summary>
     Friend Function OnDialog(ByVal answer As Action(Of Form)) As Func(Of String)
@@ -53,7 +63,7 @@ Friend Module Ui
         Dim timer As New Timer With {.Interval = 50}
         Timers.Add(timer)
         AddHandler timer.Tick, Sub()
-                                   For Each open As Form In Application.OpenForms
+                                   For Each open As Form In Application.OpenForms.Cast(Of Form).Reverse()
                                        If Not TypeOf open Is Forms.Main AndAlso open.Visible Then
                                            timer.Stop()
                                            title = open.Text
