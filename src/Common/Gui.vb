@@ -16,6 +16,7 @@ Namespace YouChoob.Common
         Private Delegate Sub DownloadStartedCallBack(ByVal webResponse As WebResponse)
         Private Delegate Sub HeaderColorsCallBack(ByVal headerStyle As HeaderStatus)
         Private Delegate Sub RemainingTimeCallBack(ByVal text As String)
+        Private Delegate Sub ShowBalloonDownloadFinishedCallBack(ByVal succeeded As Boolean)
         Private Delegate Sub StatusCallBack(ByVal text As String)
         Private Delegate Sub VideoThumbnailCallBack(ByVal fileName As String)
         Private Delegate Sub WindowTextCallBack(ByVal text As String)
@@ -138,6 +139,10 @@ Namespace YouChoob.Common
         ''' </summary>
         Friend Shared Sub ShowBalloonDownloadFinished(ByVal succeeded As Boolean)
             If Not IsMinimised Then Return
+            If Forms.Main.InvokeRequired Then
+                Forms.Main.Invoke(New ShowBalloonDownloadFinishedCallBack(AddressOf ShowBalloonDownloadFinished), succeeded)
+                Return
+            End If
             If succeeded Then
                 Forms.Main.icnSystray.ShowBalloonTip(7000, "Download Complete", "The selected video has finished downloading to your computer. Click on this balloon to open YouChoob.", ToolTipIcon.Info)
             Else
