@@ -28,6 +28,16 @@ Friend Module Ui
 
     Friend Function StartMain(ByVal settings As Types.Settings) As Forms.Main
         Utility.Serializer.SaveJson(settings, Common.Locations.File.Settings)
+        ' A window that no answer came for would hold the test in its modal loop: a minute on,
+        ' every window but the main one is closed.
+        Dim watchdog As New Timer With {.Interval = 60000}
+        Timers.Add(watchdog)
+        AddHandler watchdog.Tick, Sub()
+                                      For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                          If Not TypeOf open Is Forms.Main Then open.Close()
+                                      Next
+                                  End Sub
+        watchdog.Start()
         Dim main As Forms.Main = My.Forms.Main
         main.Show()
         Application.DoEvents()
@@ -36,21 +46,11 @@ Friend Module Ui
 
     Friend Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 30) As Boolean
         Dim deadline As Date = Date.Now.AddSeconds(seconds)
-        ' A window that no answer came for would hold the test in its modal loop: past the time,
-        ' every window but the main one is closed.
-        Using watchdog As New Timer With {.Interval = seconds * 1000}
-            AddHandler watchdog.Tick, Sub()
-                                          For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                              If Not TypeOf open Is Forms.Main Then open.Close()
-                                          Next
-                                      End Sub
-            watchdog.Start()
-            While Not condition()
-                If Date.Now > deadline Then Return False
-                Application.DoEvents()
-                Threading.Thread.Sleep(10)
-            End While
-        End Using
+        While Not condition()
+            If Date.Now > deadline Then Return False
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
         Return True
     End Function
 
