@@ -11,10 +11,6 @@ Public Class AddressBoxTests
         GetType(Control).GetMethod("On" & name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {e})
     End Sub
 
-    Private Shared Function Completed(ByVal main As Forms.Main) As Boolean
-        Return main.labStatus.Text.StartsWith("Video download completed successfully.") AndAlso main.cmdClipboardPaste.Enabled
-    End Function
-
     <Fact>
     Public Sub PasteTakesALinkAndStartsItTurnsAnIdIntoAWatchAddressAndRefusesOtherText()
         Dim main As Forms.Main = StartMain(NewSettings())
@@ -23,7 +19,7 @@ Public Class AddressBoxTests
             Clipboard.SetText(site.Root & "abc12345")
             main.cmdClipboardPaste.PerformClick()
             Assert.Equal(site.Root & "abc12345", main.txtStep1_VideoPageUrl.Text)
-            Assert.True(WaitFor(Function() Completed(main)))
+            Assert.True(WaitFor(Function() Downloaded(main)))
         End Using
 
         ' The same id already in the box is not started again, so no page is asked for.
@@ -46,7 +42,7 @@ Public Class AddressBoxTests
             Clipboard.SetText(site.Root & "abc12345")
             Dim main As Forms.Main = StartMain(settings)
             Assert.Equal(site.Root & "abc12345", main.txtStep1_VideoPageUrl.Text)
-            Assert.True(WaitFor(Function() Completed(main)))
+            Assert.True(WaitFor(Function() Downloaded(main)))
         End Using
     End Sub
 
@@ -57,7 +53,7 @@ Public Class AddressBoxTests
         Using site As New Site
             site.AddVideo("abc12345.18.mp4", 1000)
             Raise(box, "DragDrop", New DragEventArgs(New DataObject(DataFormats.Text, site.Root & "abc12345"), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
-            Assert.True(WaitFor(Function() Completed(main)))
+            Assert.True(WaitFor(Function() Downloaded(main)))
         End Using
 
         Dim title As Func(Of String) = OnDialog(Sub(window) window.Close())

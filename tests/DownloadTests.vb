@@ -5,7 +5,7 @@ Public Class DownloadTests
     Private Shared Function Download(ByVal main As Forms.Main, ByVal address As String) As String
         main.txtStep1_VideoPageUrl.Text = address
         main.cmdDownload.PerformClick()
-        WaitFor(Function() main.cmdDownload.Text = "Download" AndAlso main.labStatus.Text.StartsWith("Video download"))
+        WaitFor(Function() Downloaded(main))
         Return main.labStatus.Text
     End Function
 

@@ -44,6 +44,13 @@ Friend Module Ui
         Return main
     End Function
 
+''' <summary>
+    ''' A download has succeeded and the main window is ready for the next.
+    ''' </summary>
+    Friend Function Downloaded(ByVal main As Forms.Main) As Boolean
+        Return main.labStatus.Text.StartsWith("Video download completed successfully.") AndAlso main.cmdClipboardPaste.Enabled
+    End Function
+
     Friend Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 30) As Boolean
         Dim deadline As Date = Date.Now.AddSeconds(seconds)
         While Not condition()
