@@ -44,7 +44,7 @@ Friend Module Ui
         Return main
     End Function
 
-''' <summary>
+    ''' <summary>
     ''' A download has succeeded and the main window is ready for the next.
     ''' </summary>
     Friend Function Downloaded(ByVal main As Forms.Main) As Boolean
