@@ -67,7 +67,7 @@ Public Class DownloadTests
     End Sub
 
     <Fact>
-    Public Sub MissingPageAndPageWithoutFormatsFail()
+    Public Sub MissingPagePageWithoutFormatsAndUnreachablePageFail()
         Dim main As Forms.Main = StartMain(NewSettings())
         Using site As New Site
             Dim title As Func(Of String) = OnDialog(Sub(window) window.Close())
@@ -82,6 +82,12 @@ Public Class DownloadTests
             main.cmdDownload.PerformClick()
             Assert.Equal("Download", title())
             Assert.Equal("Video page is either not valid or was removed.", main.labStatus.Text)
+
+            title = OnDialog(Sub(window) window.Close())
+            main.txtStep1_VideoPageUrl.Text = "http://127.0.0.1:1/youtube.com/watch?v=abc12345"
+            main.cmdDownload.PerformClick()
+            Assert.Equal("The computer says No", title())
+            Assert.Equal("Error downloading video page from above URL.", main.labStatus.Text)
             CloseMain(main)
         End Using
     End Sub
