@@ -89,6 +89,7 @@ Class Url
             ' Starting a URL through the shell opens it in the default browser.
             Process.Start(url)
         Catch ex As Exception
+            Clipboard.SetText(url)
             MessageBox.Show("There was an error while trying to launch your browser to view the following link. " &
                             "The link has been copied to your clipboard so you can manually paste it into your browser." & vbNewLine & vbNewLine &
                             "    URL: " & url & vbNewLine &
