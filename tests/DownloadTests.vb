@@ -93,13 +93,17 @@ Public Class DownloadTests
     End Sub
 
     <Fact>
-    Public Sub ThumbnailMenuDeletesTheVideo()
+    Public Sub ThumbnailPlaysTheVideoOpensItsFolderAndDeletesIt()
         Dim main As Forms.Main = StartMain(NewSettings())
         Using site As New Site
             site.AddVideo("abc12345.18.mp4", 1000)
+            File.WriteAllText(Path.Combine(site.Files, "abc12345.txt"), "two words")
             Download(main, site.Root & "abc12345")
             Dim video As String = Core.EngineOld.LocalFilename
             Assert.True(File.Exists(video))
+            Dim click As Reflection.MethodInfo = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Assert.Equal(Path.Combine(Folder, "Two Words.mp4"), Opened(Sub() click.Invoke(main.picVideoThumbnail, {EventArgs.Empty})))
+            Assert.Equal(Folder, Opened(Sub() main.ctxVideoThumbnail_OpenContainingFolder.PerformClick()))
             main.ctxVideoThumbnail_DeleteVideo.PerformClick()
             Assert.False(File.Exists(video))
             CloseMain(main)

@@ -51,6 +51,24 @@ Friend Module Ui
         Return main.labStatus.Text.StartsWith("Video download completed successfully.") AndAlso main.cmdClipboardPaste.Enabled
     End Function
 
+    ''' <summary>
+    ''' Runs open with an xdg-open of the test's own first on PATH, and gives what that was
+    ''' handed, an argument a line.
+    ''' </summary>
+    Friend Function Opened(ByVal open As Action) As String
+        Dim bin As String = Path.Combine(Folder, "bin"), record As String = Path.Combine(Folder, "opened.txt")
+        If Not Directory.Exists(bin) Then
+            Directory.CreateDirectory(bin)
+            File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "printf '%s\n' ""$@"" > '" & record & ".new' && mv '" & record & ".new' '" & record & "'" & vbLf)
+            Diagnostics.Process.Start("chmod", "+x " & Path.Combine(bin, "xdg-open")).WaitForExit()
+            Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
+        End If
+        File.Delete(record)
+        open()
+        WaitFor(Function() File.Exists(record))
+        Return If(File.Exists(record), File.ReadAllText(record).TrimEnd(ControlChars.Lf), Nothing)
+    End Function
+
     Friend Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 30) As Boolean
         Dim deadline As Date = Date.Now.AddSeconds(seconds)
         While Not condition()

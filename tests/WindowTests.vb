@@ -93,6 +93,13 @@ Public Class WindowTests
     End Sub
 
     <Fact>
+    Public Sub DocumentationAndDonateGoToTheDesktopsOpener()
+        Dim main As Forms.Main = StartMain(NewSettings())
+        Assert.Equal(Common.Locations.File.Documentation, Opened(Sub() main.tbrMain_About_Documentation.PerformClick()))
+        Assert.Equal("http://www.vendor.example/donate", Opened(Sub() main.tbrMain_Donate.PerformClick()))
+    End Sub
+
+    <Fact>
     Public Sub BannerLeftClickPicksColoursAndRightClickAsksForThem()
         Dim main As Forms.Main = StartMain(NewSettings())
         Dim click As MethodInfo = GetType(Control).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance)
