@@ -20,6 +20,14 @@ Public Class DownloadTests
             Assert.Equal(bytes, File.ReadAllBytes(Path.Combine(Folder, "My Video - The First.mp4")))
             Assert.Equal(1, Common.Settings.Statistics.DownloadedVideos)
             Assert.Equal(TaskbarLib.TBPFLAG.TBPF_NOPROGRESS, CType(Common.Gui.TaskList, TaskbarLib.TaskbarListClass).ProgressState)
+
+            ' A link to a start time that ends its line.
+            Dim page As String = Path.Combine(Folder, "page.html")
+            File.WriteAllText(page, New Net.WebClient().DownloadString(site.Root & "abc12345") & "<a href=""/watch?v=abc12345&t=30"">0:30</a>")
+            main.txtStep1_VideoPageUrl.Text = New Uri(page).AbsoluteUri
+            Core.EngineOld.DownloadVideo()
+            Assert.True(WaitFor(Function() Downloaded(main)))
+            Assert.Equal(2, Common.Settings.Statistics.DownloadedVideos)
             CloseMain(main)
         End Using
     End Sub

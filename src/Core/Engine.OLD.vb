@@ -220,10 +220,10 @@ Namespace YouChoob.Core
 
                 ' Get the part of the code which defines the starting point of the video. 
                 If line.Contains("&t=") Then
-                    ' The value must be followed by another "&". If it is last on the line,
-                    ' IndexOf returns -1 and Substring throws.
+                    ' The value runs to the next "&", or to the end of the line when it is last.
                     startIndex = line.IndexOf("&t=") + 3
                     endIndex = line.IndexOf("&", startIndex)
+                    If endIndex < 0 Then endIndex = line.Length
                     StartTime = line.Substring(startIndex, endIndex - startIndex)
                 End If
 
@@ -231,6 +231,7 @@ Namespace YouChoob.Core
                 If line.Contains("&sk=") Then
                     startIndex = line.IndexOf("&sk=") + 4
                     endIndex = line.IndexOf("&", startIndex)
+                    If endIndex < 0 Then endIndex = line.Length
                     SecureKey = line.Substring(startIndex, endIndex - startIndex)
                 End If
             Next
