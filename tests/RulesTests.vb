@@ -33,5 +33,6 @@ Public Class RulesTests
         Assert.Equal("Untitled", Utility.File.ValidateFilename("/"))
         Assert.Equal("A - b 'c'", Utility.File.FormatFilename("A: b &quot;c&quot;"))
         Assert.Equal("My Video of the Day", Utility.String.CapitaliseWords("my VIDEO of the day", "of;the"))
+        Assert.Equal("My  Video", Utility.String.CapitaliseWords("my  video", "of"))
     End Sub
 End Class

@@ -18,7 +18,7 @@ Class [String]
                 If word.ToLower(CultureInfo.CurrentCulture) = e.ToLower(CultureInfo.CurrentCulture) Then exception = True
             Next
 
-            If word.Length = 1 Then
+            If word.Length <= 1 Then
                 If exception = False Then
                     result &= word.ToUpper(CultureInfo.CurrentCulture) & " "
                 Else
