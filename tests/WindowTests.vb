@@ -117,6 +117,7 @@ Public Class WindowTests
     Public Sub TrayExitSavesTheRunningTimeAndRequeuesTheUnfinishedAddress()
         Dim settings As Types.Settings = NewSettings()
         settings.Batch.List.Add("http://www.youtube.com/watch?v=second12")
+        Utility.Serializer.SaveJson(New Types.Statistics With {.AppRunningTime = TimeSpan.FromMinutes(2)}, Common.Locations.File.Statistics)
         Dim main As Forms.Main = StartMain(settings)
         main.txtStep1_VideoPageUrl.Text = "http://www.youtube.com/watch?v=first123"
         Common.RuntimeData.DownloadPercentile = 50
@@ -126,6 +127,6 @@ Public Class WindowTests
         Assert.True(main.IsDisposed)
         Dim saved As Types.Settings = Utility.Serializer.LoadJson(Of Types.Settings)(Common.Locations.File.Settings)
         Assert.Equal({"http://www.youtube.com/watch?v=first123", "http://www.youtube.com/watch?v=second12"}, saved.Batch.List)
-        Assert.True(Utility.Serializer.LoadJson(Of Types.Statistics)(Common.Locations.File.Statistics).AppRunningTime.TotalSeconds >= 1)
+        Assert.True(Utility.Serializer.LoadJson(Of Types.Statistics)(Common.Locations.File.Statistics).AppRunningTimeXml >= 121)
     End Sub
 End Class

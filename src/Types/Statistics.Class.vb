@@ -40,12 +40,12 @@ Public Class Statistics
     End Property
 
     ''' <summary>
-    ''' TimeSpan.Seconds is only the seconds component, from 0 to 59, not TotalSeconds. For 1h 2m 5s
-    ''' this returns 5.
+    ''' The whole running time in seconds, not only its seconds component: for 1h 2m 5s this
+    ''' returns 3725.
     ''' </summary>
     Public ReadOnly Property AppRunningTimeXml() As Long
         Get
-            Return _appRunningTime.Seconds
+            Return CLng(_appRunningTime.TotalSeconds)
         End Get
     End Property
 
