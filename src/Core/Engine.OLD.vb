@@ -424,6 +424,8 @@ Namespace YouChoob.Core
             Catch ex As Exception
             End Try
 
+            RemoveHandler downloadCallBack.DownloadPercentage, AddressOf DownloadPercentage
+            RemoveHandler downloadCallBack.DownloadStarting, AddressOf DownloadStarting
             ' This runs after success, failure, cancel and any swallowed exception alike.
             Gui.DownloadFinished()
 
@@ -525,6 +527,7 @@ Namespace YouChoob.Core
                 End If
 
                 theFormat = New VideoFormat
+                SignatureKey = ""
 
                 For Each theMapString As String In theMaps
 
