@@ -45,7 +45,7 @@ Class Url
             ' Removing empty entries drops the piece between "//", so arr(0) is the scheme
             ' ("http:") and arr(1) the host. The last piece is taken as the id.
             Dim arr As String() = url.Split({"/"c}, StringSplitOptions.RemoveEmptyEntries)
-            If arr.Length > 0 Then
+            If arr.Length > 1 Then
                 url = arr(0) & "//" & arr(1) & "/watch?v=" & arr(arr.Length - 1)
             End If
         End If
@@ -65,7 +65,7 @@ Class Url
     Friend Shared Function ContainsInvalidIdCharacters(ByVal id As String) As Boolean
         ' Each character is lower-cased before comparison, so upper-case letters also pass.
         Dim allowedIdCharacters() As Char = New Char() {"a"c, "b"c, "c"c, "d"c, "e"c, "f"c, "g"c, "h"c, "i"c, "j"c, "k"c, "l"c, "m"c, "n"c,
-                                                        "o"c, "p"c, "q"c, "r"c, "s"c, "t"c, "u"c, "v"c, "w"c, "x"c, "y"c, "z"c, "["c,
+                                                        "o"c, "p"c, "q"c, "r"c, "s"c, "t"c, "u"c, "v"c, "w"c, "x"c, "y"c, "z"c,
                                                         "0"c, "1"c, "2"c, "3"c, "4"c, "5"c, "6"c, "7"c, "8"c, "9"c, "_"c, "-"c}
         Dim allowedIdCharacterMatch As Boolean
 
