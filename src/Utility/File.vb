@@ -141,19 +141,21 @@ Friend NotInheritable Class File
         ' Image.FromFile keeps the file locked until that image is disposed. Copying into a new
         ' Bitmap lets the original be disposed before returning, which releases the file. Any
         ' failure, including an unreadable image, returns Nothing.
+        Dim originalImage As Image = Nothing
+        Dim g As Graphics = Nothing
         Try
 
             ' Test that the file exists
             If Not IO.File.Exists(fileName) Then Return Nothing
 
             ' Load the bitmap from the filename
-            Dim originalImage As Image = Image.FromFile(fileName)
+            originalImage = Image.FromFile(fileName)
 
             ' Create a bitmap
             Dim bevelledImage As Bitmap = New Bitmap(originalImage)
 
             ' Get the graphics object
-            Dim g As Graphics = Graphics.FromImage(bevelledImage)
+            g = Graphics.FromImage(bevelledImage)
 
             ' Build a bevel around it
             Dim boxRectangle As Rectangle = New Rectangle(0, 0, bevelledImage.Width - 1, bevelledImage.Height - 1)
@@ -163,13 +165,14 @@ Friend NotInheritable Class File
             Dim topHalfRectangle As Rectangle = New Rectangle(1, 1, bevelledImage.Width - 2, (bevelledImage.Height \ 2))
 
             ' Draw the bevel around the bitmap
-            g.DrawRectangle(New Pen(Color.Black), boxRectangle)
+            g.DrawRectangle(Pens.Black, boxRectangle)
 
             ' Build a gradient brush for the top of the bevel
             Dim topHalfBrush As Drawing2D.LinearGradientBrush = New Drawing2D.LinearGradientBrush(topHalfRectangle, Color.White, Color.FromArgb(32, Color.White), Drawing2D.LinearGradientMode.ForwardDiagonal)
 
             ' Draw gradient to top half of bevel
             g.FillRectangle(topHalfBrush, topHalfRectangle)
+            topHalfBrush.Dispose()
 
             ' Dispose of the graphics object
             g.Dispose()
@@ -183,7 +186,9 @@ Friend NotInheritable Class File
 
         Catch e As Exception
 
-            ' Exception caught, return NOTHING
+            ' Exception caught, release the file and return NOTHING
+            If g IsNot Nothing Then g.Dispose()
+            If originalImage IsNot Nothing Then originalImage.Dispose()
             Return Nothing
 
         End Try
