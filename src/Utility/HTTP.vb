@@ -61,7 +61,13 @@ Class HTTP
             'ignore error deleting file, it might not exist yet...
         End Try
 
-        Dim writeStream As Global.System.IO.FileStream = Global.System.IO.File.Create(localFilename)
+        Dim writeStream As Global.System.IO.FileStream
+        Try
+            writeStream = Global.System.IO.File.Create(localFilename)
+        Catch exception As Exception
+            rs.Close()
+            Return False
+        End Try
 
         Try
             ' Ends at the end of the stream or when EnableDownloading is cleared.
