@@ -19,17 +19,20 @@ Namespace YouChoob.Common
 #Region " Modular Methods "
 
         ''' <summary>
-        ''' A new About window is created on each call, and the field keeps the last one after it
-        ''' closes.
+        ''' A new About window is created on each call and disposed once it closes; the window
+        ''' clears the field as it closes.
         ''' </summary>
         Friend Shared Sub DisplayAbout()
-            Forms.About = New Global.YouChoob.Forms.About
-            Forms.About.ShowDialog(Forms.Main)
+            Using about As New Global.YouChoob.Forms.About
+                Forms.About = about
+                Forms.About.ShowDialog(Forms.Main)
+            End Using
         End Sub
 
         Friend Shared Sub DisplaySettings()
             Forms.Settings = New Global.YouChoob.Forms.Settings
             Forms.Settings.ShowDialog(Forms.Main)
+            Forms.Settings.Dispose()
         End Sub
 
         ''' <summary>
