@@ -38,7 +38,7 @@ Partial Class BatchDownload
         '
         Me.graBottom.BorderHighlight = System.Drawing.SystemColors.ControlDark
         Me.graBottom.BorderLowlight = System.Drawing.SystemColors.ControlLightLight
-        Me.graBottom.Borders = CType(1, VellaZa.Suite.Controls.GradientPanel.BordersFlag)
+        Me.graBottom.Borders = VellaZa.Suite.Controls.GradientPanel.BordersFlag.Top
         Me.graBottom.Button1Text = "Cancel"
         Me.graBottom.Button2Text = "Save"
         Me.graBottom.Controls.Add(Me.chkMonitorClipboard)
@@ -87,7 +87,7 @@ Partial Class BatchDownload
     "b.txt for more information."
         Me.graTop.BorderHighlight = System.Drawing.SystemColors.ControlDark
         Me.graTop.BorderLowlight = System.Drawing.SystemColors.ControlLightLight
-        Me.graTop.Borders = CType(4, VellaZa.Suite.Controls.GradientPanel.BordersFlag)
+        Me.graTop.Borders = VellaZa.Suite.Controls.GradientPanel.BordersFlag.Bottom
         Me.graTop.Dock = System.Windows.Forms.DockStyle.Top
         Me.graTop.EndColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer))
         Me.graTop.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

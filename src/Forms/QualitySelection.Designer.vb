@@ -73,7 +73,7 @@ Partial Class QualitySelection
         '
         Me.graBottom.BorderHighlight = System.Drawing.SystemColors.ControlDark
         Me.graBottom.BorderLowlight = System.Drawing.SystemColors.ControlLightLight
-        Me.graBottom.Borders = CType(1, BiQubic.Suite.Controls.GradientPanel.BordersFlag)
+        Me.graBottom.Borders = BiQubic.Suite.Controls.GradientPanel.BordersFlag.Top
         Me.graBottom.Button1Text = "Cancel"
         Me.graBottom.Button2Text = "Download"
         Me.graBottom.Dock = System.Windows.Forms.DockStyle.Bottom
@@ -93,7 +93,7 @@ Partial Class QualitySelection
         Me.graTop.Body = "Select the quality of the video you would like to download."
         Me.graTop.BorderHighlight = System.Drawing.SystemColors.ControlDark
         Me.graTop.BorderLowlight = System.Drawing.SystemColors.ControlLightLight
-        Me.graTop.Borders = CType(4, BiQubic.Suite.Controls.GradientPanel.BordersFlag)
+        Me.graTop.Borders = BiQubic.Suite.Controls.GradientPanel.BordersFlag.Bottom
         Me.graTop.Dock = System.Windows.Forms.DockStyle.Top
         Me.graTop.EndColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer))
         Me.graTop.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
