@@ -484,17 +484,16 @@ Namespace YouChoob.Core
             Dim formatRegex As New Regex("^(.*ytplayer\.config = .*\""url_encoded_fmt_stream_map\"".*)$",
                                    RegexOptions.IgnoreCase Or RegexOptions.Multiline)
             Dim formatMatch As Match = formatRegex.Match(source)
-            Dim str As String = formatMatch.Value
+            Dim config As String = formatMatch.Value
             Dim SignatureKey As String
 
             ' The +3 skips the " = " in front of the brace, so the text starts at "{"; the length
             ' ends it with the closing brace of the last "};<" on the line.
-            Dim str1 As Integer = str.IndexOf(" = {""") + 3
-            Dim str2 As Integer = str.LastIndexOf("};<") + 1 - str1
-            str = str.Substring(str1, str2)
+            Dim configStart As Integer = config.IndexOf(" = {""") + 3
+            Dim configLength As Integer = config.LastIndexOf("};<") + 1 - configStart
+            config = config.Substring(configStart, configLength)
 
-            flashVarsObject = JsonConvert.DeserializeObject(str)
-            Dim flashVarsText As String = flashVarsObject.ToString
+            flashVarsObject = JsonConvert.DeserializeObject(config)
 
             Dim jsonArgs As JToken = flashVarsObject.GetValue("args")
 
