@@ -524,7 +524,7 @@ Partial Friend Class Main
         ' Update synthesised properties...
         If (TotalBytesDownloaded > 0 AndAlso TotalBytes > 0) Then
             ' Integer percentage, for example 2,345,678 of 10,000,000 bytes gives 23.
-            DownloadPercentile = CType((CType(TotalBytesDownloaded, Double) / CType(TotalBytes, Double)) * 100, Integer)
+            DownloadPercentile = CType(TotalBytesDownloaded / TotalBytes * 100, Integer)
 
             ' Update the GUI after any progress change...
             If (DownloadPercentile <> OldPercentile) AndAlso (DownloadPercentile <> 100) Then
