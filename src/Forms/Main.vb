@@ -451,14 +451,12 @@ Partial Friend Class Main
     End Sub
 
     Private Sub tbrMain_About_YouChoob2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbrMain_About_YouChoob2.Click
-        Dim Result As MsgBoxResult
+        Dim Result As DialogResult
         Dim strMessage As String = "YouChoob 2 is a complete rewrite of the YouChoob application and contains many more features such as browsing and directly downloading from subscriptions, channels, playlists, and more." & ControlChars.NewLine & ControlChars.NewLine & _
                                    "Would you like to see more information on YC2?"
 
         Result = MessageBox.Show(strMessage, "YouChoob 2", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-        ' The DialogResult is compared with MsgBoxResult. Both enums give Yes the value 6, so the
-        ' test holds.
-        If Result = MsgBoxResult.Yes Then
+        If Result = Windows.Forms.DialogResult.Yes Then
             Try
                 Process.Start("http://software.vendor.example/?id=youchoob2")
             Catch ex As Exception
