@@ -17,14 +17,14 @@ Namespace YouChoob.Core
                 Exit Sub
             End If
 
-            Dim wc As New Module1.WindowsController
+            Dim wc As New Power.WindowsController
             ' Any action value not listed here falls through and does nothing.
             Select Case Action
-                Case Enumerations.CompletionAction.LogOff : wc.ExitWindows(Module1.WindowsController.RestartOptions.LogOff, False)
-                Case Enumerations.CompletionAction.Restart : wc.ExitWindows(Module1.WindowsController.RestartOptions.Reboot, False)
-                Case Enumerations.CompletionAction.Hibernate : wc.ExitWindows(Module1.WindowsController.RestartOptions.Hibernate, False)
-                Case Enumerations.CompletionAction.Suspend : wc.ExitWindows(Module1.WindowsController.RestartOptions.Suspend, False)
-                Case Enumerations.CompletionAction.Shutdown : wc.ExitWindows(Module1.WindowsController.RestartOptions.ShutDown, False)
+                Case Enumerations.CompletionAction.LogOff : wc.ExitWindows(Power.WindowsController.RestartOptions.LogOff, False)
+                Case Enumerations.CompletionAction.Restart : wc.ExitWindows(Power.WindowsController.RestartOptions.Reboot, False)
+                Case Enumerations.CompletionAction.Hibernate : wc.ExitWindows(Power.WindowsController.RestartOptions.Hibernate, False)
+                Case Enumerations.CompletionAction.Suspend : wc.ExitWindows(Power.WindowsController.RestartOptions.Suspend, False)
+                Case Enumerations.CompletionAction.Shutdown : wc.ExitWindows(Power.WindowsController.RestartOptions.ShutDown, False)
             End Select
         End Sub
     End Class

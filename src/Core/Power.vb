@@ -1,7 +1,7 @@
 Option Strict On
 
 Namespace YouChoob.Core
-    Friend Module Module1
+    Friend Module Power
         ''' <summary>
         ''' Ends the Windows session or powers the computer down, as CompletedAction asks once the
         ''' batch is done.
