@@ -100,6 +100,7 @@ Partial Friend Class Main
         End If
 
         RemoveWhenCompleteHandlers()                                            ' Remove event handlers for the When Complete context menu items
+        icnSystray.Visible = False                                              ' Hide systray icon, so it is not left for the finalizer to remove
 
         ' Update statistics, save settings, and clean-up...
         Common.Settings.Statistics.AppRunningTime += DateTime.Now.Subtract(StartTime)
