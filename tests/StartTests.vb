@@ -15,6 +15,7 @@ Public Class StartTests
 
         Common.Settings.Main.Downloads.DefaultDirectory = "changed"
         CloseMain(main)
+        Assert.False(main.icnSystray.Visible)
         Dim saved As Types.Settings = Utility.Serializer.LoadJson(Of Types.Settings)(Common.Locations.File.Settings)
         Assert.Equal("changed", saved.Downloads.DefaultDirectory)
         Assert.Equal(5, Utility.Serializer.LoadJson(Of Types.Statistics)(Common.Locations.File.Statistics).AppLaunched)
